@@ -53,11 +53,10 @@ Public Class Form1
             ' when no path matches.
             Me.BtnCompleteInstallation.Visible = False
             Me.LblStartHelp.Visible = True
-        End If
 
-        ' Within this ElseIf chain the first existing path wins and later folders are never
-        ' probed. Keep the order in step with the click handler below.
-        If IO.File.Exists(strFile6) Then
+            ' Within this If/ElseIf chain the first existing path wins and later folders are never
+            ' probed. Keep the order in step with the click handler below.
+        ElseIf IO.File.Exists(strFile6) Then
             ' Shell starts the process and returns without waiting for it, so the form stays open
             ' beside the recorder.
             Shell(strFile6, vbNormalFocus)
@@ -198,8 +197,7 @@ Public Class Form1
             Shell(strFile1, vbNormalFocus)
 
 
-        End If
-        If IO.File.Exists(strFile6) Then
+        ElseIf IO.File.Exists(strFile6) Then
             Shell(strFile6, vbNormalFocus)
 
         ElseIf IO.File.Exists(strFile1a) Then

@@ -61,6 +61,11 @@ Public Class LauncherTests
             form.Show()
         End Using
         Assert.Equal({"C:\Programme\Pelsanex.co.uk MP3 Recorder\Recordmix.exe"}, Launched())
+        Place("C:\Program Files\Pelsanex.co.uk MP3 Recorder\Recordmix.exe")
+        Using form As New Form1()
+            form.Show()
+        End Using
+        Assert.Equal({"C:\Programme\Pelsanex.co.uk MP3 Recorder\Recordmix.exe", "C:\Program Files\Pelsanex.co.uk MP3 Recorder\Recordmix.exe"}, Launched())
     End Sub
 
     <Fact>
@@ -69,8 +74,11 @@ Public Class LauncherTests
         Using form As New Form1()
             form.Show()
             CType(form.Controls("BtnCompleteInstallation"), Button).PerformClick()
+            Assert.Equal({"C:\Programfiler\Pelsanex.co.uk MP3 Recorder\MP3Recorder.exe"}, Launched())
+            Place("C:\Program Files\Pelsanex.co.uk MP3 Recorder\MP3Recorder.exe")
+            CType(form.Controls("BtnCompleteInstallation"), Button).PerformClick()
         End Using
-        Assert.Equal({"C:\Programfiler\Pelsanex.co.uk MP3 Recorder\MP3Recorder.exe"}, Launched())
+        Assert.Equal({"C:\Programfiler\Pelsanex.co.uk MP3 Recorder\MP3Recorder.exe", "C:\Program Files\Pelsanex.co.uk MP3 Recorder\MP3Recorder.exe"}, Launched())
     End Sub
 
     ''' <summary>

@@ -158,7 +158,7 @@ Public Class Form1
     ''' asks the user to restart once the install is done. The form does not re-check for the
     ''' recorder after the installer exits, and if no installer path exists the click does nothing.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCompleteInstallation.Click
+    Private Sub BtnCompleteInstallation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCompleteInstallation.Click
         '' First look here
         Dim strFile1 As String = "C:\Program Files\Pelsanex.co.uk MP3 Recorder\MP3Recorder.exe"
         Dim strFile6 As String = "C:\Program Files (x86)\Pelsanex.co.uk MP3 Recorder\MP3Recorder.exe"
